@@ -12,8 +12,8 @@ Public Class frmConfigureColumns
 
         ' we do it this way in order to avoid faults caused by the designer reading the gif resource from this file
         ' when the up and down images are referenced directly in the form's properties
-        btnUp.Image = Image.FromFile(DalvirixGlobals.Current.ApplicationPath(True) & "Resources\UpArrow.gif")
-        btnDown.Image = Image.FromFile(DalvirixGlobals.Current.ApplicationPath(True) & "Resources\DownArrow.gif")
+        btnUp.Image = Image.FromFile(DalvirixGlobals.Current.ApplicationPath(True) & "Resources/UpArrow.gif")
+        btnDown.Image = Image.FromFile(DalvirixGlobals.Current.ApplicationPath(True) & "Resources/DownArrow.gif")
 
         ' This is the caller's list, not a copy, so OK reorders it and sets Checked in place, and
         ' name edits change its headers directly.

@@ -43,7 +43,7 @@ Public Class frmDownloadLatestVersion
     End Property
 #End Region
     Public Function CheckForUpdates() As Boolean
-        pbIcon.Image = Image.FromFile(DalvirixGlobals.Current.ApplicationPath(True) & "Resources\dalvirixIcon.png")
+        pbIcon.Image = Image.FromFile(DalvirixGlobals.Current.ApplicationPath(True) & "Resources/dalvirixIcon.png")
 
         Dim CheckedInfo As String
 
@@ -103,7 +103,7 @@ Public Class frmDownloadLatestVersion
         Return tmpFileInfo
     End Function
     Private Sub btnDownload_Click(sender As Object, e As EventArgs) Handles btnDownload.Click
-        Dim updaterPath As String = DalvirixGlobals.Current.ApplicationPath(True) & "UpdateApp\Dalvirix PIV Modeling Tool Updater.exe"
+        Dim updaterPath As String = DalvirixGlobals.Current.ApplicationPath(True) & "UpdateApp/Dalvirix PIV Modeling Tool Updater.exe"
 
         Dim argString As String = """" & HttpFilePath & """ " & FileInfo.FileSize & " """ & SwFile.ApplicationPath(2) & """ """ & DalvirixGlobals.Current.ProxyHost & """ " & DalvirixGlobals.Current.ProxyPort
 

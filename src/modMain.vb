@@ -20,6 +20,7 @@ Module modMain
     <STAThread>
     Public Sub Main(ByVal args() As String)
         Dim strError As String = ""
+        AddHandler Application.ThreadException, AddressOf UnhandledThreadException
 
         ' Everything after this reads DalvirixGlobals.Current, so this must run first.
         SetupApplication()

@@ -1,0 +1,66 @@
+Imports System.Reflection
+Imports Aldenor.Data
+Imports Aldenor.IO
+
+' The tests share the program's global settings, so they run one at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Gives each test its own application-data folder, ini file and copy of the shipped database, made the way the
+''' program's start-up makes them.
+''' </summary>
+Friend Module TestSetup
+    Friend Function StartGlobals(Optional ByVal intRegion As DalvirixRegion = DalvirixRegion.AM, Optional ByVal intLanguage As DalvirixLanguage = DalvirixLanguage.EN) As DalvirixGlobals
+        Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", Path.Combine(Path.GetTempPath(), "dalvirix-tests", Guid.NewGuid().ToString("N")))
+        SwFile.ApplicationPathSet(AppDomain.CurrentDomain.BaseDirectory)
+        Dim g As New DalvirixGlobals(DalvirixGlobals.ApplicationLocale.Windows, True, "Dalvirix PSST.ini")
+        DalvirixGlobals.Current = g
+        g.SetConnection(New SwDbConnection(g.AppDataPath(True) & "Resources\Dalvirix.mdb"))
+        g.Region = intRegion
+        g.Language = intLanguage
+        ResynchPartsDatabase()
+        ' The texts are cached for the whole run; each test starts with none.
+        GetType(DalvirixTextTranslations).GetField("TextDataTable", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, Nothing)
+        Return g
+    End Function
+
+    Friend Function CallPrivate(ByVal target As Object, ByVal strMethod As String, ParamArray args() As Object) As Object
+        Dim t As Type = If(TypeOf target Is Type, CType(target, Type), target.GetType)
+        Dim m As MethodInfo = t.GetMethod(strMethod, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Static Or BindingFlags.Instance)
+        Return m.Invoke(If(TypeOf target Is Type, Nothing, target), args)
+    End Function
+End Module
+
+''' <summary>
+''' Answers the modal windows that a call opens: each window that appears while it is in use is handed to the answer,
+''' which clicks or closes it, and its text is kept in Seen.
+''' </summary>
+Friend Class ModalAnswer
+    Implements IDisposable
+    Private WithEvents tmrPoll As New Timer With {.Interval = 50}
+    Private ReadOnly answer As Action(Of Form)
+    Private ReadOnly known As New HashSet(Of Form)
+    Public ReadOnly Seen As New List(Of Form)
+
+    Public Sub New(ByVal answer As Action(Of Form))
+        For Each f As Form In Application.OpenForms
+            known.Add(f)
+        Next
+        Me.answer = answer
+        tmrPoll.Start()
+    End Sub
+
+    Private Sub tmrPoll_Tick(sender As Object, e As EventArgs) Handles tmrPoll.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+            If f.Visible AndAlso known.Add(f) Then
+                Seen.Add(f)
+                answer(f)
+            End If
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        tmrPoll.Stop()
+        tmrPoll.Dispose()
+    End Sub
+End Class
