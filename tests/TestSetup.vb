@@ -26,7 +26,8 @@ Friend Module TestSetup
 
     Friend Function CallPrivate(ByVal target As Object, ByVal strMethod As String, ParamArray args() As Object) As Object
         Dim t As Type = If(TypeOf target Is Type, CType(target, Type), target.GetType)
-        Dim m As MethodInfo = t.GetMethod(strMethod, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Static Or BindingFlags.Instance)
+        Dim m As MethodInfo = t.GetMethods(BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Static Or BindingFlags.Instance).
+            First(Function(mi) mi.Name = strMethod AndAlso mi.GetParameters.Length = args.Length)
         Return m.Invoke(If(TypeOf target Is Type, Nothing, target), args)
     End Function
 End Module
