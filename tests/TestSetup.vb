@@ -30,6 +30,29 @@ Friend Module TestSetup
             First(Function(mi) mi.Name = strMethod AndAlso mi.GetParameters.Length = args.Length)
         Return m.Invoke(If(TypeOf target Is Type, Nothing, target), args)
     End Function
+    ''' <summary>
+    ''' The text of a message box (Mono's message box window keeps it in a field), or the window's caption.
+    ''' </summary>
+    Friend Function MessageText(ByVal f As Form) As String
+        Dim fi As FieldInfo = f.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Return If(fi Is Nothing, f.Text, CStr(fi.GetValue(f)))
+    End Function
+
+    ''' <summary>
+    ''' Answers an open or save file dialog with the path; any other window (a message box) is closed.
+    ''' </summary>
+    Friend Function AnswerFileDialog(ByVal strPath As String) As Action(Of Form)
+        Return Sub(f)
+                   Dim controls As List(Of Control) = Aldenor.Windows.Forms.SwForm.GetAllControls(f)
+                   Dim cbxFileName As ComboBox = controls.OfType(Of ComboBox).FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                   If cbxFileName Is Nothing Then
+                       f.Close()
+                       Return
+                   End If
+                   cbxFileName.Text = strPath
+                   controls.OfType(Of Button).First(Function(b) {"Open", "Save"}.Contains(b.Text.Replace("&", ""))).PerformClick()
+               End Sub
+    End Function
 End Module
 
 ''' <summary>
