@@ -143,7 +143,7 @@ Partial Public Class frmPivEnergyModelingTool
         ' This needs an exact text match; if the template's rule differs even in spacing, the font
         ' size silently stays at 10.
         strHTML = strHTML.Replace(".scheduledata {font-family:Sans-Serif; font-size:10}", ".scheduledata {font-family:Sans-Serif; font-size:16}")
-        Dim strWatermarkPath As String = DalvirixGlobals.Current.ApplicationPath(True) & "Resources\Watermark.jpg"
+        Dim strWatermarkPath As String = DalvirixGlobals.Current.ApplicationPath(True) & "Resources/Watermark.jpg"
         ' The absolute path is quoted because the install path may contain spaces, which an
         ' unquoted CSS url cannot hold.
         strHTML = strHTML.Replace("background-image: url(image.png);", "background-image: url('" & strWatermarkPath & "');")

@@ -2,13 +2,13 @@ Imports Aldenor.Types
 
 ''' <summary>
 ''' The calculation of shared/piv-calculation.md on small fixed data, against values worked out by hand.
-''' Data: a flat schedule (people and lighting 0.62 every hour, HVAC always on, constant outside air), two weather bins
-''' (65 °F for 2000 h, 95 °F for 1000 h), SASc 55, IASc 75, IASh 70, SASh 90, Qc 1000 GPM, Qh 500 GPM, ΔTc 10, ΔTh 20,
-''' 2 chillers of 500 tons in all at 0.6 kW/ton, cooling shares OA 20 Skin 30 Plug 10 People 20 Lighting 20, heating
-''' shares OA 25 Skin 25 Plug 10 People 20 Lighting 20.
-''' Load fractions: cooling at 95 (Tmax): 0.3 + 0.2 + (0.2 + 0.1 + 0.2) × 0.62 = 0.81, fPD 0.9; cooling at 65:
-''' fSkin = 0, fOA = (65 − 55) / (95 − 55) = 0.25, 0.2 × 0.25 + 0.31 = 0.36, fPD 0.6; heating only at 65 (Tmin):
-''' 0.25 + 0.25 + 0.31 = 0.81, fPD 0.9.
+''' Data: a flat schedule (people and lighting 0.5 every hour, HVAC always on, constant outside air), two weather bins
+''' (65 °F and 95 °F, 1000 h each), SASc 55, IASc 75, IASh 70, SASh 90, Qc 1000 GPM, Qh 500 GPM, ΔTc 10, ΔTh 20,
+''' 3 chillers of 600 tons in all at 0.6 kW/ton, cooling shares OA 24 Skin 38 Plug 8 People 10 Lighting 20, heating
+''' shares OA 30 Skin 32 Plug 8 People 10 Lighting 20.
+''' Load fractions: cooling at 95 (Tmax): 0.24 + 0.38 + (0.08 + 0.1 + 0.2) × 0.5 = 0.81, fPD 0.9; cooling at 65:
+''' fSkin = 0, fOA = (65 − 55) / (95 − 55) = 0.25, 0.24 × 0.25 + 0.19 = 0.25, fPD 0.5; heating only at 65 (Tmin):
+''' 0.3 + 0.32 + 0.19 = 0.81, fPD 0.9.
 ''' </summary>
 Public Class CalculationTests
 
@@ -17,7 +17,7 @@ Public Class CalculationTests
         Dim g As DalvirixGlobals = StartGlobals()
         Dim strError As String = String.Empty
         For intHour = 1 To 24
-            g.DalvirixConnection.ExecuteNonQuery("INSERT INTO Schedules VALUES ('Flat Test', @Hour, 0.62, 0.62, 'On', 0.62, 0.62, 'On', 0.62, 0.62, 'On')", strError, New SwParameter("@Hour", intHour))
+            g.DalvirixConnection.ExecuteNonQuery("INSERT INTO Schedules VALUES ('Flat Test', @Hour, 0.5, 0.5, 'On', 0.5, 0.5, 'On', 0.5, 0.5, 'On')", strError, New SwParameter("@Hour", intHour))
         Next
         Assert.Equal(String.Empty, strError)
 
@@ -35,20 +35,20 @@ Public Class CalculationTests
         frm.nudDeltaTCooling.Value = 10
         frm.nudDeltaTHeating.Value = 20
         frm.optConstantOA.Checked = True
-        frm.nudQuantityOfChillers.Value = 2
-        frm.nudTotalSizeOfChillers.Value = 500
+        frm.nudQuantityOfChillers.Value = 3
+        frm.nudTotalSizeOfChillers.Value = 600
         frm.nudUtility.Value = 0.1D
         frm.nudPdCost.Value = 50000
         frm.nudPiCost.Value = 100000
         frm.nudInflation.Value = 3
         frm.nudAnnualKwh.Value = 1000000
         ' Slots: OutsideAir, Skin, Plug, People, Lighting.
-        frm.PercentsCooling = {20D, 30D, 10D, 20D, 20D}
-        frm.PercentsHeating = {25D, 25D, 10D, 20D, 20D}
+        frm.PercentsCooling = {24D, 38D, 8D, 10D, 20D}
+        frm.PercentsHeating = {30D, 32D, 8D, 10D, 20D}
         Dim dt As New DataTable("WeatherData")
         dt.Columns.Add("Temperature", GetType(Double))
         dt.Columns.Add("Hours", GetType(Double))
-        dt.Rows.Add(65.0, 2000.0)
+        dt.Rows.Add(65.0, 1000.0)
         dt.Rows.Add(95.0, 1000.0)
         frm.dtWeatherData = dt
         If configure IsNot Nothing Then configure(frm)
@@ -58,85 +58,110 @@ Public Class CalculationTests
 
     <Fact>
     Public Sub PdvFlowAndDeltaT()
-        Dim frm As frmPivEnergyModelingTool = Calculate()
+        Dim frm As frmPivEnergyModelingTool = Calculate(Sub(f) DalvirixGlobals.Current.IniFile.WriteEntry("Application", "DeveloperMode", "true"))
 
-        ' Cooling: PDV (1000 × 0.9 + 2000 × 0.6) / 3000 × 1000 = 700, PIV (1000 × 0.81 + 2000 × 0.36) / 3000 × 1000 = 510.
+        ' Cooling: PDV (0.9 + 0.5) / 2 × 1000 = 700, PIV (0.81 + 0.25) / 2 × 1000 = 530.
         Assert.Equal("700.0", frm.txtPdCoolingGpm.Text)
-        Assert.Equal("510.0", frm.txtPiCoolingGpm.Text)
-        Assert.Equal("190.0", frm.txtSavingsCoolingGpm.Text)
+        Assert.Equal("530.0", frm.txtPiCoolingGpm.Text)
+        Assert.Equal("170.0", frm.txtSavingsCoolingGpm.Text)
         ' Heating: 500 × 0.9 = 450, 500 × 0.81 = 405.
         Assert.Equal("450.0", frm.txtPdHeatingGpm.Text)
         Assert.Equal("405.0", frm.txtPiHeatingGpm.Text)
         Assert.Equal("45.0", frm.txtSavingsHeatingGpm.Text)
-        ' ΔT with PDVs: 10 × 1530 / 2100 = 7.29.
-        Assert.Equal("7.3", frm.txtPdCoolingDegrees.Text)
+        ' ΔT with PDVs: 10 × (810 + 250) / (900 + 500) = 7.57.
+        Assert.Equal("7.6", frm.txtPdCoolingDegrees.Text)
 
         ' Hourly table: D = 500 × 1000 × 10 = 5,000,000 BTUh for cooling, 500 × 500 × 20 = 5,000,000 for heating.
         Assert.Equal(24, frm.dtCalculations.Rows.Count)
         Dim r As DataRow = frm.dtCalculations.Rows(0)
-        Assert.Equal(1500000, CDbl(r("BTUhSkinLoadCooling")), 6)
-        Assert.Equal(1000000, CDbl(r("BTUhWeekdayOutsideAirActualCooling")), 6)
-        Assert.Equal(620000, CDbl(r("BTUhSundayPlugActualCooling")), 6)
+        Assert.Equal(1900000, CDbl(r("BTUhSkinLoadCooling")), 6)
+        Assert.Equal(1200000, CDbl(r("BTUhWeekdayOutsideAirActualCooling")), 6)
+        Assert.Equal(200000, CDbl(r("BTUhSundayPlugActualCooling")), 6)
         Assert.Equal(4050000, CDbl(r("HourlyLoadsSaturdayHeating")), 6)
         Assert.Equal(81, CDbl(r("PercentLoadWeekdayCooling")), 6)
         Assert.Equal("On", r("SundayHvac"))
 
-        ' Bins: 95 °F cools 1000 h at 81 %; 65 °F cools 2000 h at 36 % (600 / 360 GPM) and heats 2000 h at 81 %.
+        ' Bins: 95 °F cools 1000 h at 81 %; 65 °F cools 1000 h at 25 % (500 / 250 GPM) and heats 1000 h at 81 %.
         Assert.Equal(2, frm.dtCoolingBins.Rows.Count)
         Dim b95 As DataRow = frm.dtCoolingBins.Select("Temperature = 95")(0)
         Assert.Equal(1000, CDbl(b95("CoolingHours")), 6)
         Assert.Equal(81, CDbl(b95("CoolingPercentLoad")), 6)
         Assert.Equal(0, CDbl(b95("HeatingHours")), 6)
         Dim b65 As DataRow = frm.dtCoolingBins.Select("Temperature = 65")(0)
-        Assert.Equal(600, CDbl(b65("PdCoolingGpm")), 6)
-        Assert.Equal(360, CDbl(b65("PiCoolingGpm")), 6)
-        Assert.Equal(2000, CDbl(b65("HeatingHours")), 6)
+        Assert.Equal(500, CDbl(b65("PdCoolingGpm")), 6)
+        Assert.Equal(250, CDbl(b65("PiCoolingGpm")), 6)
+        Assert.Equal(1000, CDbl(b65("HeatingHours")), 6)
         Assert.Equal(450, CDbl(b65("PdHeatingGpm")), 6)
+
+        ' In developer mode the diagnostic window shows both tables.
+        Dim frmDiagnostic As frmPivEnergyModelingDiagnostic = Application.OpenForms.OfType(Of frmPivEnergyModelingDiagnostic).Single
+        Assert.Same(frm.dtCalculations, frmDiagnostic.dgvCoolingCalculations.DataSource)
+        Assert.Same(frm.dtCoolingBins, frmDiagnostic.dgvCoolingBins.DataSource)
+        frmDiagnostic.Close()
     End Sub
 
     <Fact>
     Public Sub PumpCondenserAndChillerKwh()
         Dim frm As frmPivEnergyModelingTool = Calculate()
 
-        ' CHW pumps: 1000 × 0.0269 × 1000 × (0.9³ − 0.81³) + 2000 × 0.0269 × 1000 × (0.6³ − 0.36³) = 5314.34 + 9110.71.
-        Assert.Equal("14,425", frm.txtChwKwh.Text)
-        ' Heating pumps: 2000 × 0.0269 × 500 × (0.9³ − 0.81³) = 5314.34.
-        Assert.Equal("5,314", frm.txtHeatingKwh.Text)
-        ' Condenser: 0.0269 × 3 × 500 / 2 = 20.175 kW a pump; at 95 both run 2 chillers, at 65 PDV 2 and PIV 1: 2000 × 20.175.
-        Assert.Equal("40,350", frm.txtCondenserKwh.Text)
-        ' Chillers: 1000 × 500 × 0.81 × 0.6 × 0.01 × (10 − 9) + 2000 × 500 × 0.36 × 0.6 × 0.01 × (10 − 6) = 2430 + 8640.
-        Assert.Equal("11,070", frm.txtChillerKwh.Text)
-        Assert.Equal("65,845", frm.txtCoolingKwh.Text)
-        Assert.Equal("71,159", frm.txtTotalKwh.Text)
+        ' CHW pumps: 1000 × 0.0269 × 1000 × (0.9³ − 0.81³) + 1000 × 0.0269 × 1000 × (0.5³ − 0.25³) = 5314.34 + 2942.19.
+        Assert.Equal("8,257", frm.txtChwKwh.Text)
+        ' Heating pumps: 1000 × 0.0269 × 500 × (0.9³ − 0.81³) = 2657.17.
+        Assert.Equal("2,657", frm.txtHeatingKwh.Text)
+        ' Condenser: 0.0269 × 3 × 600 / 3 = 16.14 kW a pump; at 95 both run 3 chillers, at 65 PDV 2 and PIV 1: 1000 × 16.14.
+        Assert.Equal("16,140", frm.txtCondenserKwh.Text)
+        ' Chillers: 1000 × 600 × 0.81 × 0.6 × 0.01 × (10 − 9) + 1000 × 600 × 0.25 × 0.6 × 0.01 × (10 − 5) = 2916 + 4500.
+        Assert.Equal("7,416", frm.txtChillerKwh.Text)
+        Assert.Equal("31,813", frm.txtCoolingKwh.Text)
+        Assert.Equal("34,470", frm.txtTotalKwh.Text)
         ' BTU = kWh × 3412, dollars = kWh × 0.1.
-        Assert.Equal("242,795,809", frm.txtTotalBtuh.Text)
-        Assert.Equal("1,443", frm.txtChwDollars.Text)
-        Assert.Equal("7,116", frm.txtTotalDollars.Text)
+        Assert.Equal("28,171,262", frm.txtChwBtuh.Text)
+        Assert.Equal("826", frm.txtChwDollars.Text)
+        Assert.Equal("3,447", frm.txtTotalDollars.Text)
     End Sub
 
     <Fact>
     Public Sub RoiTenYearValueAndLeedPoints()
-        ' Savings $7115.94 a year; the PIVs cost 50,000 more.
+        ' Savings $3446.97 a year; the PIVs cost 50,000 more.
         Dim frm As frmPivEnergyModelingTool = Calculate()
-        ' ln(1 + 50000 × 0.03 / 7115.94) / ln(1.03) = 6.47; 7115.94 × (1.03^10 − 1) / 0.03 = 81,576.
-        Assert.Equal("6.5", frm.txtRoiYears.Text)
-        Assert.Equal("81,576", frm.txtInflationValue.Text)
-        ' 71,159 of 1,000,000 kWh is 7.1 %: 1 point.
-        Assert.Equal("7.1", frm.txtTotalPercent.Text)
-        Assert.Equal("1", frm.txtLeed.Text)
+        ' ln(1 + 50000 × 0.03 / 3446.97) / ln(1.03) = 12.22; 3446.97 × (1.03^10 − 1) / 0.03 = 39,516.
+        Assert.Equal("12.2", frm.txtRoiYears.Text)
+        Assert.Equal("39,516", frm.txtInflationValue.Text)
+        ' 34,470 of 1,000,000 kWh is 3.4 %: no point.
+        Assert.Equal("3.4", frm.txtTotalPercent.Text)
+        Assert.Equal("0", frm.txtLeed.Text)
 
-        ' No inflation: 50000 / 7115.94 = 7.03 years, ten years 71,159; 71,159 of 200,000 kWh is 35.6 %: 14 points.
+        ' No inflation: 50000 / 3446.97 = 14.5 years, ten years 34,470; 34,470 of 100,000 kWh is 34.5 %: 13 points.
         frm = Calculate(Sub(f)
                             f.nudInflation.Value = 0
-                            f.nudAnnualKwh.Value = 200000
+                            f.nudAnnualKwh.Value = 100000
                         End Sub)
-        Assert.Equal("7.0", frm.txtRoiYears.Text)
-        Assert.Equal("71,159", frm.txtInflationValue.Text)
-        Assert.Equal("35.6", frm.txtTotalPercent.Text)
-        Assert.Equal("14", frm.txtLeed.Text)
+        Assert.Equal("14.5", frm.txtRoiYears.Text)
+        Assert.Equal("34,470", frm.txtInflationValue.Text)
+        Assert.Equal("34.5", frm.txtTotalPercent.Text)
+        Assert.Equal("13", frm.txtLeed.Text)
 
         ' A PIV that costs no more pays back at once.
         frm = Calculate(Sub(f) f.nudPiCost.Value = 50000)
         Assert.Equal("0.0", frm.txtRoiYears.Text)
+    End Sub
+
+    <Fact>
+    Public Sub ViewDetailsWritesTheWorkbook()
+        Dim frm As frmPivEnergyModelingTool = Calculate()
+        CallPrivate(frm, "lnkViewDetails_LinkClicked", Nothing, Nothing)
+
+        ' The workbook outlives the link's clean-up of the .xls and .csv files.
+        Dim strWorkbook As String = Directory.GetFiles(DalvirixGlobals.Current.TempFilePath(False), "Export*.xml").Single
+        Dim xml As XDocument = XDocument.Load(strWorkbook)
+        Dim ss As XNamespace = "urn:schemas-microsoft-com:office:spreadsheet"
+        Dim sheets = xml.Root.Elements(ss + "Worksheet").ToList
+        Assert.Equal({"Calculations", "Bins"}, sheets.Select(Function(x) x.Attribute(ss + "Name").Value).ToArray)
+        Dim headers As String() = sheets(0).Descendants(ss + "Row").First.Elements.Select(Function(c) c.Value).ToArray
+        Assert.Contains("Skin Cooling Load", headers)
+        Assert.Contains("Weekday HVAC Load", headers)
+        Assert.DoesNotContain("WeekdayPeople", headers)
+        Assert.Equal(25, sheets(0).Descendants(ss + "Row").Count)
+        Assert.Equal(3, sheets(1).Descendants(ss + "Row").Count)
     End Sub
 End Class

@@ -20,7 +20,7 @@ Public Class ReportTests
 
         Assert.Equal(String.Empty, CStr(args(0)))
         Assert.Contains(".scheduledata {font-family:Sans-Serif; font-size:16}", strHtml)
-        Assert.Contains("background-image: url('" & g.ApplicationPath(True) & "Resources\Watermark.jpg');", strHtml)
+        Assert.Contains("background-image: url('" & g.ApplicationPath(True) & "Resources/Watermark.jpg');", strHtml)
         Assert.DoesNotContain("{Body}", strHtml)
         Assert.Contains("<table class=""scheduledata""", strHtml)
         Assert.Contains("Acme&amp;Co", strHtml)

@@ -125,6 +125,8 @@ Namespace Aldenor.Data
                 Dim values(fieldCount - 1) As Object
                 For index As Integer = 0 To fieldCount - 1
                     values(index) = reader.GetValue(index)
+                    ' Mono.Data.Sqlite hands REAL columns back as Single; the stored value is a double.
+                    If TypeOf values(index) Is Single Then values(index) = reader.GetDouble(index)
                 Next
                 records.Add(values)
             End While
