@@ -59,7 +59,7 @@ Public Class PdfFileListEntry
             If Not strBase.EndsWith(System.IO.Path.DirectorySeparatorChar.ToString) Then
                 strBase = strBase & System.IO.Path.DirectorySeparatorChar
             End If
-            Dim strFull As String = System.IO.Path.GetFullPath(Me.LocalFileFullPath)
+            Dim strFull As String = System.IO.Path.GetFullPath(Me.LocalFileFullPath.Replace("\"c, System.IO.Path.DirectorySeparatorChar))
             Return strFull.Length > strBase.Length AndAlso strFull.StartsWith(strBase, StringComparison.OrdinalIgnoreCase)
         Catch ex As Exception
             Return False

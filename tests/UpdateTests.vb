@@ -91,7 +91,7 @@ Public Class UpdateTests
         ' A current local copy opens without the download window.
         Assert.Equal(pdf.LocalFileFullPath, pdf.EnsureLatestAndGetFullPath())
 
-        For Each strName As String In {"../Outside.pdf", "../../Outside.pdf", String.Empty}
+        For Each strName As String In {"../Outside.pdf", "..\Outside.pdf", String.Empty}
             Assert.Equal("Invalid PDF file name: " & strName, New PdfFileListEntry(strName, dateServer, 4).DownloadBinaryFile())
         Next
         Assert.False(File.Exists(Path.Combine(g.AppDataPath(True), "Outside.pdf")))

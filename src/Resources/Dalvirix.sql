@@ -350,6 +350,7 @@ INSERT INTO TextTranslations (TextId, FormId, LanguageRegion, [Text]) VALUES ('m
 INSERT INTO TextTranslations (TextId, FormId, LanguageRegion, [Text]) VALUES ('mnuExit', 'frmPivEnergyModelingTool', 'EN-AM', 'Exit');
 INSERT INTO TextTranslations (TextId, FormId, LanguageRegion, [Text]) VALUES ('mnuEditScheduleCustomerInformation', 'frmPivEnergyModelingTool', 'EN-AM', 'Customer Information...');
 INSERT INTO TextTranslations (TextId, FormId, LanguageRegion, [Text]) VALUES ('EditToolStripMenuItem', 'frmPivEnergyModelingTool', 'EN-AM', 'Edit');
+INSERT INTO TextTranslations (TextId, FormId, LanguageRegion, [Text]) VALUES ('lblPdfDownloadStatus', '', 'EN-AM', 'Downloading PDF file');
 INSERT INTO TextTranslations (TextId, FormId, LanguageRegion, [Text]) VALUES ('HelpToolStripMenuItem', 'frmPivEnergyModelingTool', 'EN-AM', 'Help');
 INSERT INTO TextTranslations (TextId, FormId, LanguageRegion, [Text]) VALUES ('mnuAbout', 'frmPivEnergyModelingTool', 'EN-AM', 'About...');
 INSERT INTO TextTranslations (TextId, FormId, LanguageRegion, [Text]) VALUES ('btnCalculate', 'frmPivEnergyModelingTool', 'EN-AM', 'Calculate');
@@ -412,6 +413,7 @@ INSERT INTO TextTranslations (TextId, FormId, LanguageRegion, [Text]) VALUES ('m
 INSERT INTO TextTranslations (TextId, FormId, LanguageRegion, [Text]) VALUES ('mnuExit', 'frmPivEnergyModelingTool', 'ES-AM', 'Salir');
 INSERT INTO TextTranslations (TextId, FormId, LanguageRegion, [Text]) VALUES ('mnuEditScheduleCustomerInformation', 'frmPivEnergyModelingTool', 'ES-AM', 'Información del cliente...');
 INSERT INTO TextTranslations (TextId, FormId, LanguageRegion, [Text]) VALUES ('EditToolStripMenuItem', 'frmPivEnergyModelingTool', 'ES-AM', 'Editar');
+INSERT INTO TextTranslations (TextId, FormId, LanguageRegion, [Text]) VALUES ('lblPdfDownloadStatus', '', 'ES-AM', 'Descargando archivo PDF');
 INSERT INTO TextTranslations (TextId, FormId, LanguageRegion, [Text]) VALUES ('HelpToolStripMenuItem', 'frmPivEnergyModelingTool', 'ES-AM', 'Ayuda');
 INSERT INTO TextTranslations (TextId, FormId, LanguageRegion, [Text]) VALUES ('mnuAbout', 'frmPivEnergyModelingTool', 'ES-AM', 'Acerca de...');
 INSERT INTO TextTranslations (TextId, FormId, LanguageRegion, [Text]) VALUES ('btnCalculate', 'frmPivEnergyModelingTool', 'ES-AM', 'Calcular');
