@@ -19,10 +19,16 @@ Friend Module TestSetup
         g.Region = intRegion
         g.Language = intLanguage
         ResynchPartsDatabase()
-        ' The texts are cached for the whole run; each test starts with none.
-        GetType(DalvirixTextTranslations).GetField("TextDataTable", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, Nothing)
+        ResetTexts()
         Return g
     End Function
+
+    ''' <summary>
+    ''' The texts are cached for the whole run, as until a restart; each test starts with none.
+    ''' </summary>
+    Friend Sub ResetTexts()
+        GetType(DalvirixTextTranslations).GetField("TextDataTable", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, Nothing)
+    End Sub
 
     Friend Function CallPrivate(ByVal target As Object, ByVal strMethod As String, ParamArray args() As Object) As Object
         Dim t As Type = If(TypeOf target Is Type, CType(target, Type), target.GetType)

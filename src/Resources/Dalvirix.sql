@@ -12,6 +12,11 @@ CREATE TABLE Schedules (BuildingType TEXT NOT NULL, Hour INTEGER NOT NULL,
 CREATE TABLE ChillerTypes (ChillerType TEXT PRIMARY KEY, KwPerTon REAL NOT NULL);
 CREATE TABLE ZipCodes (Zip TEXT PRIMARY KEY, Latitude REAL, Longitude REAL);
 CREATE TABLE TextTranslations (LanguageTextId INTEGER PRIMARY KEY AUTOINCREMENT, TextId TEXT, FormId TEXT DEFAULT '', LanguageRegion TEXT, [Text] TEXT);
+-- The language import inserts a translation without its form: it takes the form of the English text it translates.
+CREATE TRIGGER TextTranslationsFormId AFTER INSERT ON TextTranslations WHEN IFNULL(NEW.FormId, '') = '' BEGIN
+  UPDATE TextTranslations SET FormId = IFNULL((SELECT FormId FROM TextTranslations WHERE TextId = NEW.TextId AND LanguageRegion LIKE 'EN-%' LIMIT 1), '')
+  WHERE LanguageTextId = NEW.LanguageTextId;
+END;
 CREATE TABLE Enumerations (PropertyName TEXT, Value INTEGER, DefaultDisplayText TEXT, AmAltImportText TEXT, AmShortText TEXT,
   EuAltImportText TEXT, ApAltImportText TEXT, ExistsIn TEXT);
 
@@ -340,7 +345,7 @@ INSERT INTO Enumerations VALUES ('AmUnitType', 0, 'Imperial', 'IP|English', 'IP'
 INSERT INTO Enumerations VALUES ('AmUnitType', 1, 'Metric', 'SI', 'SI', '', '', 'AM');
 
 -- Texts by control Name (TextId). FormId 'frmPivEnergyModelingTool' for the main window, '' for the other forms.
--- EN-AM rows with no ES-AM row yet (left for the language export/import to fill): btnLanguageExporter, lblCustomerNumber, lblDalvirixFax, Multiplier.
+-- EN-AM rows with no ES-AM row yet (left for the language export/import to fill): btnLanguageExporter, lblCustomerNumber, lblDalvirixFax, Multiplier, lnkViewDetails.
 INSERT INTO TextTranslations (TextId, FormId, LanguageRegion, [Text]) VALUES ('frmPivEnergyModelingTool', 'frmPivEnergyModelingTool', 'EN-AM', 'PIV Energy Modeling Tool');
 INSERT INTO TextTranslations (TextId, FormId, LanguageRegion, [Text]) VALUES ('FileToolStripMenuItem', 'frmPivEnergyModelingTool', 'EN-AM', 'File');
 INSERT INTO TextTranslations (TextId, FormId, LanguageRegion, [Text]) VALUES ('mnuSave', 'frmPivEnergyModelingTool', 'EN-AM', 'Save...');
@@ -417,7 +422,6 @@ INSERT INTO TextTranslations (TextId, FormId, LanguageRegion, [Text]) VALUES ('l
 INSERT INTO TextTranslations (TextId, FormId, LanguageRegion, [Text]) VALUES ('HelpToolStripMenuItem', 'frmPivEnergyModelingTool', 'ES-AM', 'Ayuda');
 INSERT INTO TextTranslations (TextId, FormId, LanguageRegion, [Text]) VALUES ('mnuAbout', 'frmPivEnergyModelingTool', 'ES-AM', 'Acerca de...');
 INSERT INTO TextTranslations (TextId, FormId, LanguageRegion, [Text]) VALUES ('btnCalculate', 'frmPivEnergyModelingTool', 'ES-AM', 'Calcular');
-INSERT INTO TextTranslations (TextId, FormId, LanguageRegion, [Text]) VALUES ('lnkViewDetails', 'frmPivEnergyModelingTool', 'ES-AM', 'Ver detalles');
 INSERT INTO TextTranslations (TextId, FormId, LanguageRegion, [Text]) VALUES ('lnkModifyCooling', 'frmPivEnergyModelingTool', 'ES-AM', 'Modificar cargas de refrigeración');
 INSERT INTO TextTranslations (TextId, FormId, LanguageRegion, [Text]) VALUES ('lnkModifyHeating', 'frmPivEnergyModelingTool', 'ES-AM', 'Modificar cargas de calefacción');
 INSERT INTO TextTranslations (TextId, FormId, LanguageRegion, [Text]) VALUES ('lnkEnergyValue', 'frmPivEnergyModelingTool', 'ES-AM', 'Valor energético de las PIV');
