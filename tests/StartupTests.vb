@@ -80,13 +80,16 @@ Public Class StartupTests
 
     <Fact>
     Public Sub TextLookupFallsBackToEnglish()
-        Dim g As DalvirixGlobals = StartGlobals(DalvirixRegion.AM, DalvirixLanguage.ES)
         Dim strError As String = String.Empty
-        For Each row As String() In {({"tstA", "ES-AM", "Hola"}), ({"tstA", "EN-AM", "Hello"}), ({"tstB", "EN-AM", "Only English"}),
-                                     ({"tstC", "EN-AM", "American English"}), ({"tstC", "EN-AP", "Asia English"}), ({"tstD", "CN-AP", "Chinese"})}
-            g.DalvirixConnection.ExecuteNonQuery("INSERT INTO TextTranslations (TextId, FormId, LanguageRegion, [Text]) VALUES (@TextId, 'frmTest', @LanguageRegion, @Text)", strError,
-                New SwParameter("@TextId", row(0)), New SwParameter("@LanguageRegion", row(1)), New SwParameter("@Text", row(2)))
-        Next
+        Dim addTexts As Action = Sub()
+                                     For Each row As String() In {({"tstA", "ES-AM", "Hola"}), ({"tstA", "EN-AM", "Hello"}), ({"tstB", "EN-AM", "Only English"}),
+                                                                  ({"tstC", "EN-AM", "American English"}), ({"tstC", "EN-AP", "Asia English"}), ({"tstD", "CN-AP", "Chinese"})}
+                                         DalvirixGlobals.Current.DalvirixConnection.ExecuteNonQuery("INSERT INTO TextTranslations (TextId, FormId, LanguageRegion, [Text]) VALUES (@TextId, 'frmTest', @LanguageRegion, @Text)", strError,
+                                             New SwParameter("@TextId", row(0)), New SwParameter("@LanguageRegion", row(1)), New SwParameter("@Text", row(2)))
+                                     Next
+                                 End Sub
+        StartGlobals(DalvirixRegion.AM, DalvirixLanguage.ES)
+        addTexts()
         Assert.Equal(String.Empty, strError)
 
         Assert.Equal("Hola", DalvirixTextTranslations.GetText("tstA"))
@@ -97,11 +100,7 @@ Public Class StartupTests
 
         ' In Asia Pacific the region's English comes before the Americas' English.
         StartGlobals(DalvirixRegion.AP, DalvirixLanguage.CN)
-        g = DalvirixGlobals.Current
-        For Each row As String() In {({"tstC", "EN-AM", "American English"}), ({"tstC", "EN-AP", "Asia English"}), ({"tstD", "CN-AP", "Chinese"})}
-            g.DalvirixConnection.ExecuteNonQuery("INSERT INTO TextTranslations (TextId, FormId, LanguageRegion, [Text]) VALUES (@TextId, 'frmTest', @LanguageRegion, @Text)", strError,
-                New SwParameter("@TextId", row(0)), New SwParameter("@LanguageRegion", row(1)), New SwParameter("@Text", row(2)))
-        Next
+        addTexts()
         Assert.Equal("Chinese", DalvirixTextTranslations.GetText("tstD"))
         Assert.Equal("Asia English", DalvirixTextTranslations.GetText("tstC"))
     End Sub
