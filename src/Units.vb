@@ -139,7 +139,7 @@ Public Class FlowSteamUnits
         Select Case intFromUnit
             Case Units.lbshr
                 If intToUnit = Units.Kghr Then
-                    Return 2.2046
+                    Return 0.45359
                 End If
         End Select
 

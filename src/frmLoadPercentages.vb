@@ -42,8 +42,12 @@ Public Class frmLoadPercentages
     Private Sub Recalculate() Handles nudSkin.ValueChanged, nudSkin.TextChanged,
         nudPlug.ValueChanged, nudPlug.TextChanged, nudPeople.ValueChanged, nudPeople.TextChanged,
         nudLighting.ValueChanged, nudLighting.TextChanged, nudOutsideAir.ValueChanged, nudOutsideAir.TextChanged
-        Dim decTotal As Decimal = nudOutsideAir.Value + nudSkin.Value + nudPlug.Value +
-            nudPeople.Value + nudLighting.Value
+        ' Reads the text as typed: reading Value would commit and re-format a half-typed entry.
+        Dim decTotal As Decimal = 0
+        Dim decValue As Decimal
+        For Each oNud In New NumericUpDown() {nudOutsideAir, nudSkin, nudPlug, nudPeople, nudLighting}
+            If Decimal.TryParse(oNud.Text, decValue) Then decTotal += decValue
+        Next
         txtTotal.Text = decTotal.ToString("F1")
         btnOK.Enabled = (decTotal = 100)
     End Sub

@@ -115,6 +115,8 @@ Public Class StartupTests
         Assert.Equal(1, g.Units.ConvertPressureForInternal(6894.757), 6)
         Assert.Equal(6.30902, g.Units.ConvertFlowForDisplay(100, ValveApplicationMode.Water), 5)
         Assert.Equal(100, g.Units.ConvertFlowForInternal(6.30902, ValveApplicationMode.Water), 5)
+        Assert.Equal(453.59, g.Units.ConvertFlowForDisplay(1000, ValveApplicationMode.Steam), 2)
+        Assert.Equal(220.46, g.Units.ConvertFlowForInternal(100, ValveApplicationMode.Steam), 2)
 
         g.Region = DalvirixRegion.AP
         g.Units.LoadUnitsForWin(g)

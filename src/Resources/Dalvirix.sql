@@ -182,7 +182,6 @@ INSERT INTO WeatherData VALUES ('Minneapolis, MN', 92, 29);
 INSERT INTO WeatherData VALUES ('Minneapolis, MN', 97, 3);
 
 -- Load shares in percent of the design load (Skin, Lighting, People, Plug, OutsideAir); each mode sums to 100.
--- Left out on purpose: Hospital in zone 6A (Minneapolis), so the program's 'no data' path can be seen.
 INSERT INTO BuildingZoneData VALUES ('Office', '1A', 20, 19, 12, 18, 31, 39, 6, 5, 7, 43);
 INSERT INTO BuildingZoneData VALUES ('Office', '2A', 21, 20, 12, 18, 29, 42, 4, 4, 5, 45);
 INSERT INTO BuildingZoneData VALUES ('Office', '2B', 25, 21, 13, 20, 21, 44, 4, 4, 6, 42);
@@ -214,6 +213,7 @@ INSERT INTO BuildingZoneData VALUES ('Hospital', '3A', 15, 17, 12, 14, 42, 29, 2
 INSERT INTO BuildingZoneData VALUES ('Hospital', '3B', 19, 18, 12, 15, 36, 30, 2, 2, 3, 63);
 INSERT INTO BuildingZoneData VALUES ('Hospital', '4A', 15, 18, 12, 15, 40, 30, 2, 2, 3, 63);
 INSERT INTO BuildingZoneData VALUES ('Hospital', '5A', 13, 19, 13, 16, 39, 31, 2, 2, 3, 62);
+INSERT INTO BuildingZoneData VALUES ('Hospital', '6A', 12, 20, 14, 17, 37, 32, 1, 2, 3, 62);
 
 -- Hourly schedules (Hour 1..24 = hour ending): people and lighting as fractions 0..1, HVAC On/Off.
 INSERT INTO Schedules VALUES ('Office', 1, 0, 0.05, 'Off', 0, 0.05, 'Off', 0, 0.05, 'Off');
