@@ -1,7 +1,7 @@
 Imports Aldenor.Types
 
 ''' <summary>
-''' The calculation of shared/piv-calculation.md on small fixed data, against values worked out by hand.
+''' Calculate on small fixed data, against values worked out by hand, in the invariant culture.
 ''' Data: a flat schedule (people and lighting 0.5 every hour, HVAC always on, constant outside air), two weather bins
 ''' (65 °F and 95 °F, 1000 h each), SASc 55, IASc 75, IASh 70, SASh 90, Qc 1000 GPM, Qh 500 GPM, ΔTc 10, ΔTh 20,
 ''' 3 chillers of 600 tons in all at 0.6 kW/ton, cooling shares OA 24 Skin 38 Plug 8 People 10 Lighting 20, heating
@@ -11,9 +11,18 @@ Imports Aldenor.Types
 ''' 0.3 + 0.32 + 0.19 = 0.81, fPD 0.9.
 ''' </summary>
 Public Class CalculationTests
+    Implements IDisposable
+    Private ReadOnly cultureBefore As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+
+    Public Sub New()
+        Threading.Thread.CurrentThread.CurrentCulture = Globalization.CultureInfo.InvariantCulture
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Threading.Thread.CurrentThread.CurrentCulture = cultureBefore
+    End Sub
 
     Private Shared Function Calculate(Optional ByVal configure As Action(Of frmPivEnergyModelingTool) = Nothing) As frmPivEnergyModelingTool
-        Threading.Thread.CurrentThread.CurrentCulture = Globalization.CultureInfo.InvariantCulture
         Dim g As DalvirixGlobals = StartGlobals()
         Dim strError As String = String.Empty
         For intHour = 1 To 24

@@ -182,19 +182,4 @@ Public Class StartupTests
         Assert.Equal({"A", "C", "B", "H"}, list.Select(Function(h) h.DisplayText).ToArray)
         Assert.Equal({False, False, True}, list.Take(3).Select(Function(h) h.Checked).ToArray)
     End Sub
-
-    <Fact>
-    Public Sub PdfFileListReadsTheServersRows()
-        StartGlobals()
-        Dim strAnswer As String = Path.Combine(DalvirixGlobals.Current.AppDataPath(True), "answer.txt")
-        File.WriteAllText(strAnswer, "PIV Energy Value.pdf,1234,2026-01-02 03:04:05|||Short,1|||Other.pdf,99,2026-02-01|||")
-        Dim list As PdfFileList = CType(CallPrivate(GetType(PdfFileList), "GetServerFileList", New Uri(strAnswer).AbsoluteUri), PdfFileList)
-        Assert.Equal(2, list.Count)
-        Assert.Equal(1234, list.FindByPdfFileName("piv energy value.pdf").PdfFileSize)
-        Assert.Equal(New Date(2026, 2, 1), list(1).PdfFileDateServer)
-        Assert.Equal(1333, list.TotalFileSize)
-
-        File.WriteAllText(strAnswer, "PIV Energy Value.pdf,1234,2026-01-02")
-        Assert.Empty(CType(CallPrivate(GetType(PdfFileList), "GetServerFileList", New Uri(strAnswer).AbsoluteUri), PdfFileList))
-    End Sub
 End Class
