@@ -28,7 +28,7 @@ Public Class PressureUnits
   ''' 1000 = 0.001.
   ''' </summary>
   Public Function GetConversionFactor(ByVal intFromUnit As PressureUnits.Units, ByVal intToUnit As PressureUnits.Units) As Double
-    If intFromUnit = intToUnit Then Return 1.0
+    If intFromUnit = intToUnit OrElse intFromUnit = Units.Unknown OrElse intToUnit = Units.Unknown Then Return 1.0
     Select Case intFromUnit
       Case Units.psi
         Select Case intToUnit
@@ -73,7 +73,7 @@ Public Class SizeUnits
     Return dblVal * GetConversionFactor(InternalUnit, DisplayUnit)
   End Function
   Public Function GetConversionFactor(ByVal intFromUnit As SizeUnits.Units, ByVal intToUnit As SizeUnits.Units) As Double
-    If intFromUnit = intToUnit Then Return 1.0
+    If intFromUnit = intToUnit OrElse intFromUnit = Units.Unknown OrElse intToUnit = Units.Unknown Then Return 1.0
     Select Case intFromUnit
       Case Units.in
         Select Case intToUnit
@@ -119,7 +119,7 @@ Public Class VelocityUnits
   End Function
 
   Public Function GetConversionFactor(ByVal intFromUnit As VelocityUnits.Units, ByVal intToUnit As VelocityUnits.Units) As Double
-    If intFromUnit = intToUnit Then Return 1.0
+    If intFromUnit = intToUnit OrElse intFromUnit = Units.Unknown OrElse intToUnit = Units.Unknown Then Return 1.0
     Select Case intFromUnit
       Case Units.fps
         Select Case intToUnit

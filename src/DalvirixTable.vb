@@ -18,9 +18,10 @@ Public Class DalvirixTable
         Next
         For Each dr As DataRow In dt.Rows
             For Each strColumnName In strColumns
-                ' A name with no source column still gets its Text column, which stays empty.
+                ' A name with no source column or no lookup table still gets its Text column, which stays empty.
                 If dt.Columns(strColumnName) IsNot Nothing Then
                     Dim tblEnum As Data.LookUpTable = Data.LookUpTableDictionary.FindLookUpTable(strColumnName)
+                    If tblEnum Is Nothing Then Continue For
                     If dt.Columns(strColumnName).DataType Is GetType(Integer) Then
                         Dim intSelected As Integer = 0
                         intSelected = Aldenor.Data.SwDataRow.GetIntegerValue(dr, strColumnName, 0, 0)

@@ -10,7 +10,7 @@ Public Class DalvirixTextTranslations
 
     ''' <summary>
     ''' Both paths fill the same cache, and whichever runs first loads it. Only the AltUI path
-    ''' adds RowKey and builds the index.
+    ''' adds RowKey and builds the index, reloading the cache when the index is not built yet.
     ''' </summary>
     Public Shared Function GetText(ByVal strTextId As String, Optional ByVal strFormId As String = "") As String
         Dim bg As DalvirixGlobals = DalvirixGlobals.Current
@@ -61,7 +61,7 @@ Public Class DalvirixTextTranslations
     End Function
 
     Private Shared Function GetText(ByVal strTextId As String, ByVal strFormId As String, ByVal intLanguage As DalvirixLanguage, ByVal intRegion As DalvirixRegion) As String
-        If TextDataTable Is Nothing Then
+        If TextLookupTable Is Nothing Then
             ' RowKey joins TextId and LanguageRegion, e.g. "lblSelectText-DE-AF", so a single
             ' index lookup replaces the row scan.
             Dim strSql As String = "SELECT *, TextId + '-' + LanguageRegion AS RowKey FROM TextTranslations WHERE LanguageRegion LIKE '%" & intRegion.ToString & "%'"

@@ -221,7 +221,7 @@ Public Class DalvirixUnits
 
             'LoadAmUnitType
             If globals.Region = DalvirixRegion.AM Then
-                Dim intAmUnitType = SwEnum.Parse(Of DalvirixAmUnitType)(.CustomerInformationField("DalvirixAmUnitType"), DalvirixAmUnitType.Imperial)
+                Dim intAmUnitType = SwEnum.Parse(Of DalvirixAmUnitType)(.CustomerInformationField(AM_UNIT_FIELD), DalvirixAmUnitType.Imperial)
                 .AmUnitType = intAmUnitType
                 SetAmUnitType(intAmUnitType, DalvirixRegion.AM)
             End If
@@ -415,7 +415,7 @@ Public Class AreaUnits
     Public Function GetConversionFactor(intFromUnit As Units, intToUnit As Units) As Double
         'Purpose: Provide a list of conversion factors
         'FROM ft2
-        If intFromUnit = intToUnit Then
+        If intFromUnit = intToUnit OrElse intFromUnit = Units.Unknown OrElse intToUnit = Units.Unknown Then
             Return 1.0
         Else
             Select Case intFromUnit
@@ -481,7 +481,7 @@ Public Class FlowAirUnits
     Public Function GetConversionFactor(intFromUnit As Units, intToUnit As Units) As Double
         'Purpose: Provide a list of conversion factors
         'FROM CFM conversion factors
-        If intFromUnit = intToUnit Then
+        If intFromUnit = intToUnit OrElse intFromUnit = Units.Unknown OrElse intToUnit = Units.Unknown Then
             Return 1.0
         Else
             Select Case intFromUnit
@@ -539,7 +539,7 @@ Public Class ForceUnits
 
     Public Function GetConversionFactor(intFromUnit As Units, intToUnit As Units) As Double
         'Purpose: Provide a list of conversion factors
-        If intFromUnit = intToUnit Then
+        If intFromUnit = intToUnit OrElse intFromUnit = Units.Unknown OrElse intToUnit = Units.Unknown Then
             Return 1.0
         Else
             Select Case intFromUnit
@@ -602,7 +602,7 @@ Public Class TorqueUnits
     Public Function GetConversionFactor(intFromUnit As Units, intToUnit As Units) As Double
         'Purpose: Provide a list of conversion factors
         'FROM the inlbs value 
-        If intFromUnit = intToUnit Then
+        If intFromUnit = intToUnit OrElse intFromUnit = Units.Unknown OrElse intToUnit = Units.Unknown Then
             Return 1.0
         Else
             Select Case intFromUnit
@@ -663,7 +663,7 @@ Public Class VelocityAirUnits
     Public Function GetConversionFactor(intFromUnit As Units, intToUnit As Units) As Double
         'Purpose: Provide a list of conversion factors
         'FROM the FPM value 
-        If intFromUnit = intToUnit Then
+        If intFromUnit = intToUnit OrElse intFromUnit = Units.Unknown OrElse intToUnit = Units.Unknown Then
             Return 1.0
         Else
             Select Case intFromUnit

@@ -30,8 +30,8 @@ Public Class FlowWaterUnits
     ''' 0.22712472 = 2.2712.
     ''' </summary>
     Public Function GetConversionFactor(ByVal intFromUnit As Units, ByVal intToUnit As Units) As Double
-        '*** If the units are the same, return 1.0
-        If intFromUnit = intToUnit Then
+        '*** If the units are the same, or one is not set (Unknown), return 1.0
+        If intFromUnit = intToUnit OrElse intFromUnit = Units.Unknown OrElse intToUnit = Units.Unknown Then
             Return 1.0
         End If
 
@@ -80,8 +80,8 @@ Public Class FlowCoefficientUnits
     ''' Only Cv to Kvs is stored, so 10 Cv gives 8.62 Kvs. Kvs to Cv uses 1 / 0.8620689 ≈ 1.16.
     ''' </summary>
     Public Function GetConversionFactor(ByVal intFromUnit As Units, ByVal intToUnit As Units) As Double
-        '*** If the units are the same, return 1.0
-        If intFromUnit = intToUnit Then
+        '*** If the units are the same, or one is not set (Unknown), return 1.0
+        If intFromUnit = intToUnit OrElse intFromUnit = Units.Unknown OrElse intToUnit = Units.Unknown Then
             Return 1.0
         End If
 
@@ -131,8 +131,8 @@ Public Class FlowSteamUnits
     ''' Only the lbshr-to-Kghr factor is stored; the opposite direction uses its reciprocal.
     ''' </summary>
     Public Function GetConversionFactor(ByVal intFromUnit As Units, ByVal intToUnit As Units) As Double
-        '*** If the units are the same, return 1.0
-        If intFromUnit = intToUnit Then
+        '*** If the units are the same, or one is not set (Unknown), return 1.0
+        If intFromUnit = intToUnit OrElse intFromUnit = Units.Unknown OrElse intToUnit = Units.Unknown Then
             Return 1.0
         End If
 

@@ -123,6 +123,25 @@ Public Class StartupTests
         Assert.Equal(FlowWaterUnits.Units.ls, g.Units.FlowWater.InternalUnit)
         Assert.Equal(PressureUnits.Units.kPa, g.Units.Pressure.DisplayUnit)
         Assert.Equal(DalvirixAmUnitType.Metric, g.AmUnitType)
+
+        ' A unit not set (Unknown) converts nothing: with no region, the saved display units meet unset internal ones.
+        g.Units.SaveFlowUnits(FlowWaterUnits.Units.GPM)
+        g.Units.SavePressureUnits(PressureUnits.Units.psi)
+        g.Region = DalvirixRegion.Undefined
+        Dim units As New DalvirixUnits
+        units.LoadUnitsForWin(g)
+        Assert.Equal(5.0, units.ConvertFlowForDisplay(5, ValveApplicationMode.Water))
+        Assert.Equal(5.0, units.ConvertPressureForInternal(5))
+        Assert.Equal(5.0, New FlowSteamUnits With {.DisplayUnit = FlowSteamUnits.Units.Kghr}.ConvertInternalToDisplay(5))
+        Assert.Equal(5.0, New FlowCoefficientUnits With {.InternalUnit = FlowCoefficientUnits.Units.Cv}.ConvertDisplayToInternal(5))
+
+        ' The web locale reads the unit type back from the account field it is saved under.
+        Dim web As New DalvirixGlobals(DalvirixGlobals.ApplicationLocale.Web, False, "Dalvirix PSST.ini")
+        DalvirixGlobals.Current = web
+        web.Region = DalvirixRegion.AM
+        web.Units.SetAmUnitType(DalvirixAmUnitType.Metric, DalvirixRegion.AM)
+        web.Units.LoadUnitsForWeb(web)
+        Assert.Equal(DalvirixAmUnitType.Metric, web.AmUnitType)
     End Sub
 
     <Fact>
@@ -132,14 +151,21 @@ Public Class StartupTests
         Dim tbl As Data.LookUpTable = Data.LookUpTableDictionary.FindLookUpTable("PROJECTSTATUS")
         Assert.Equal("Closed", tbl.FindByValue(1).GetDisplayText)
         Assert.Equal(0, tbl.GetValue("active", DalvirixRegion.AM))
+        ' Without a short-text translation the AmShortText column is shown.
+        Assert.Equal("SI", Data.LookUpTableDictionary.FindLookUpTable("AmUnitType").FindByValue(1).GetDisplayText)
 
         Dim dt As New DataTable
         dt.Columns.Add("ProjectStatus", GetType(Integer))
-        dt.Rows.Add(1)
-        DalvirixTable.PopulateEnumerations(dt, {"ProjectStatus"})
+        dt.Columns.Add("Unlisted", GetType(Integer))
+        dt.Rows.Add(1, 1)
+        DalvirixTable.PopulateEnumerations(dt, {"ProjectStatus", "Unlisted"})
         DalvirixTable.PopulateEnumeration(dt, "ProjectStatus", "ProjectStatus", "Status")
         Assert.Equal("Closed", dt.Rows(0)("ProjectStatusText"))
         Assert.Equal("Closed", dt.Rows(0)("Status"))
+        Assert.True(IsDBNull(dt.Rows(0)("UnlistedText")))
+
+        Data.LookUpTableDictionary.Reset()
+        Assert.Null(Data.LookUpTableDictionary.FindLookUpTable("ProjectStatus"))
     End Sub
 
     <Fact>

@@ -43,11 +43,11 @@ Namespace Data
         End Sub
 
         ''' <summary>
-        ''' Returns Nothing for an unknown name.
+        ''' Returns Nothing for an unknown name, and while no tables are loaded.
         ''' </summary>
         Public Shared Function FindLookUpTable(ByVal strTableName As String) As LookUpTable
             strTableName = strTableName.ToLower
-            If LookUpTables.ContainsKey(strTableName.ToLower) Then
+            If LookUpTables IsNot Nothing AndAlso LookUpTables.ContainsKey(strTableName.ToLower) Then
                 Return LookUpTables.Item(strTableName)
             Else
                 Return Nothing

@@ -168,7 +168,9 @@ Namespace Data
       If DisplayText = String.Empty Then DisplayText = Aldenor.Data.SwDataRow.GetStringValue(dr, "DefaultDisplayText", "", "")
       Me.DisplayText = DisplayText
 
-      Me.ShortText = DalvirixTextTranslations.GetText(Ident & "-ShortText", "")
+      ' Without a translation, the short text read from the AmShortText column stays.
+      ShortText = DalvirixTextTranslations.GetText(Ident & "-ShortText", "")
+      If ShortText <> String.Empty Then Me.ShortText = ShortText
 
       ' ExistsIn is matched case-insensitively by substring, so "AM,EU" sets ExistsInAm and
       ' ExistsInEu and leaves ExistsInAp False.
