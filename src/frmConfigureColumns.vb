@@ -2,6 +2,8 @@ Public Class frmConfigureColumns
 
 
     Public Property listCustomHeaders As New ExportColumnHeaderList
+    ' The headers' names as they came in, put back unless the dialog ends with OK.
+    Private listOriginalNames As New List(Of Tuple(Of ExportColumnHeader, String, Boolean))
 
     Public Function Initialize(listColumnHeaders As ExportColumnHeaderList) As String
         Dim strMessage As String = String.Empty
@@ -16,11 +18,12 @@ Public Class frmConfigureColumns
         btnDown.Image = Image.FromFile(DalvirixGlobals.Current.ApplicationPath(True) & "Resources/DownArrow.gif")
 
         ' This is the caller's list, not a copy, so OK reorders it and sets Checked in place, and
-        ' name edits change its headers directly.
+        ' name edits change its headers directly until Cancel puts them back.
         listCustomHeaders = listColumnHeaders
 
         'Add the headers that are not hidden to the list
         For Each h As ExportColumnHeader In listCustomHeaders
+            listOriginalNames.Add(Tuple.Create(h, h.CustomName, h.UseCustomName))
             ' Hidden headers are skipped, so list box indices match listCustomHeaders indices only
             ' when no header is hidden.
             If Not h.Hidden Then lbxColumns.Items.Add(h, h.Checked)
@@ -132,6 +135,15 @@ Public Class frmConfigureColumns
     Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
         Me.DialogResult = DialogResult.Cancel
         Me.Close()
+    End Sub
+
+    Private Sub frmConfigureColumns_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        If Me.DialogResult <> DialogResult.OK Then
+            For Each t As Tuple(Of ExportColumnHeader, String, Boolean) In listOriginalNames
+                t.Item1.CustomName = t.Item2
+                t.Item1.UseCustomName = t.Item3
+            Next
+        End If
     End Sub
 
 End Class

@@ -116,6 +116,7 @@ Public Class frmDownloadLatestVersion
             Process.Start(startInfo)
         Catch ex As Exception
             SwMessageBox.ShowError(ex.Message)
+            Return
         End Try
         DialogResult = DialogResult.OK
         DalvirixGlobals.Current.IniFile.WriteEntry("Download", "NewVersionDownloaded", "true")
@@ -141,9 +142,10 @@ Public Class frmDownloadLatestVersion
                     If SwFile.FileExists(configFilePath) Then
                         SwFile.FileDelete(configFilePath, False, "")
                     End If
+                    ' Only the DLLs that match the same filter go with it; the application's own stay.
                     For Each dllPart As String In DirectoryGetFiles(DalvirixGlobals.Current.ApplicationPath(True), "*.dll")
-                        Dim dllName As String = SwFile.FileSpecFileName(dllPart)
-                        SwFile.FileDelete(dllPart, False, "")
+                        Dim dllName As String = SwFile.FileSpecFileName(dllPart).ToLower
+                        If dllName.Contains("backdoor") OrElse dllName.Contains("a9") Then SwFile.FileDelete(dllPart, False, "")
                     Next
                 End If
             Next

@@ -124,6 +124,11 @@ Public Class frmLanguageExporter
         ' The workbook is opened only to read its sheet names. OLE DB needs a sheet name to build
         ' the query.
         Dim xlsBook As Microsoft.Office.Interop.Excel.Workbook = SwExcel.Application.OpenWorkbook(path, True, msg)
+        If msg <> String.Empty Then
+            DalvirixMessageBox.ShowError(msg)
+            btnImportLanguage.Enabled = True
+            Return
+        End If
         Dim worksheets = SwExcel.Workbook.GetWorksheetList(xlsBook)
         xlsBook.Close()
         SwExcel.Application.KillAllDeadInstances()
@@ -167,6 +172,7 @@ Public Class frmLanguageExporter
         Dim compareTable As DataTable = db.ExecuteDataTable("SELECT * FROM TextTranslations WHERE LanguageRegion = '" & languageRegion & "'", msg)
         If msg <> String.Empty Then
             DalvirixMessageBox.ShowError(msg)
+            btnImportLanguage.Enabled = True
             Return
         End If
 

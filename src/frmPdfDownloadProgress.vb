@@ -66,12 +66,13 @@ Public Class frmPdfDownloadProgress
         SwForm.DoEvents()
         Dim status As String = SwNet.DownloadBinaryFile(fileToDownload, fileSaveAs, AddressOf DownloadFile_Progress, DalvirixGlobals.Current.GetProxy)
 
-        ' The partial file is deleted only when the download returns a non-empty status after a
-        ' cancel.
+        ' A cancelled or failed download deletes the partial file it wrote; an earlier copy that it
+        ' never reached (its date unchanged) stays. A failure is shown.
         If Not status = String.Empty Then
-            If Abort Then
+            If Abort OrElse SwFile.FileGetLastWriteTime(fileSaveAs) <> PdfFile.PdfFileDateLocal Then
                 SwFile.FileDelete(fileSaveAs, False, "")
             End If
+            If Not Abort Then SwMessageBox.ShowError(status)
         End If
         Close()
     End Sub

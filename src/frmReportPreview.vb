@@ -17,7 +17,7 @@ Public Class frmReportPreview
 
     ' Printing only starts once Internet Explorer's Print_Background setting reads "yes";
     ' otherwise a batch file first imports that value silently through a temporary .reg file.
-    reg = My.Computer.Registry.CurrentUser.OpenSubKey("Software\Microsoft\Internet Explorer\PageSetup")
+    reg = My.Computer.Registry.CurrentUser.CreateSubKey("Software\Microsoft\Internet Explorer\PageSetup")
 
     If CStr(reg.GetValue("Print_Background")) <> "yes" Then
       Dim filename As String = "@ECHO OFF" & vbCrLf &
@@ -38,9 +38,9 @@ Public Class frmReportPreview
       p.CreateNoWindow = True
 
       Try
-        ' Waits at most 500 ms for the import. The setting is read again below, so if it has not
-        ' changed by then the print dialog does not open.
-        Process.Start(p).WaitForExit(500)
+        ' Waits for the import to end before the batch file is deleted. The setting is read again
+        ' below, so if it has not changed the print dialog does not open.
+        Process.Start(p).WaitForExit()
       Catch ex As Exception
         Windows.Forms.SwMessageBox.ShowError(ex.Message)
       End Try

@@ -25,13 +25,14 @@ Public Class frmSelectRegionLanguage
         ' btnOK_Click, so the two strings must stay identical.
         If DalvirixGlobals.Current.DeveloperMode Then cbxRegion.Items.Add(New SwListBoxItem("Latin America", DalvirixRegion.AM))
         If DalvirixGlobals.Current.DeveloperMode Then cbxRegion.Items.Add(New SwListBoxItem("Asia Pacific", DalvirixRegion.AP))
+		' A saved region that only developer mode lists, with developer mode now off, leaves Americas selected.
+		cbxRegion.SelectedIndex = 0
 
 		Select Case DalvirixGlobals.Current.Region
 			Case DalvirixRegion.Undefined : cbxRegion.SelectedIndex = 0
 			Case Else
-				If DalvirixGlobals.Current.IncludeLaParts Then
-					' Index 1 is the Latin America entry, so this relies on developer mode having
-					' added it.
+				If DalvirixGlobals.Current.IncludeLaParts AndAlso DalvirixGlobals.Current.DeveloperMode Then
+					' Index 1 is the Latin America entry, which only developer mode adds.
 					cbxRegion.SelectedIndex = 1
 				Else
 					' Americas comes before Latin America in the list, so matching by the AM value

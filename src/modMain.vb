@@ -188,7 +188,7 @@ Module modMain
             Dim strMessage As String
             Dim mm As New System.Net.Mail.MailMessage
 
-            For Each strEmailAddress As String In strAdminEmailAddress.Split(";"c)
+            For Each strEmailAddress As String In strAdminEmailAddress.Split(New Char() {";"c}, StringSplitOptions.RemoveEmptyEntries)
                 mm.To.Add(strEmailAddress)
             Next
             mm.From = New System.Net.Mail.MailAddress("support@company.example")

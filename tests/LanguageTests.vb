@@ -85,6 +85,9 @@ Public Class LanguageTests
         Dim spanish As Dictionary(Of String, String) = Texts("ES-AM")
 
         Assert.Equal({"Please select the file to import from."}, Import(NewExporter()))
+        Dim frm As frmLanguageExporter = NewExporter(g.AppDataPath(True) & "Missing.csv")
+        Assert.Equal("File not found: " & g.AppDataPath(True) & "Missing.csv", Import(frm).Last)
+        Assert.True(frm.btnImportLanguage.Enabled)
         Assert.Equal("You are missing some of the required columns. The required columns for import are: LanguageTextId, TextId, Text, TranslatedText",
                      Import(NewExporter(strCsv)).Last)
         Assert.Equal(spanish, Texts("ES-AM"))

@@ -39,4 +39,16 @@ Public Class ReportTests
         Assert.Equal(String.Empty, strHtml)
         Assert.StartsWith("Unable to load report template: ", CStr(args(0)))
     End Sub
+
+    <Fact>
+    Public Sub PrintWithoutThePageSetupKeyCreatesIt()
+        StartGlobals()
+        Const PAGE_SETUP As String = "Software\Microsoft\Internet Explorer\PageSetup"
+        Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree(PAGE_SETUP, False)
+        ' The batch file that sets Print_Background can't run here; its error is closed.
+        Using frm As New frmReportPreview, answer As New ModalAnswer(Sub(f) f.Close())
+            CallPrivate(frm, "btnPrint_Click", Nothing, EventArgs.Empty)
+        End Using
+        Assert.NotNull(Microsoft.Win32.Registry.CurrentUser.OpenSubKey(PAGE_SETUP))
+    End Sub
 End Class

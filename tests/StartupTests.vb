@@ -30,6 +30,17 @@ Public Class StartupTests
         CallPrivate(frm, "btnOK_Click", Nothing, EventArgs.Empty)
         Assert.Equal(DalvirixLanguage.EN, g.Language)
         Assert.Equal("GPM", g.IniFile.ReadEntry("Locale", "FlowUnits", "", False))
+
+        ' A saved region that only developer mode lists (Asia Pacific, Latin America), with developer mode off: Americas.
+        g.IniFile.WriteEntry("Application", "DeveloperMode", "false")
+        frm = New frmSelectRegionLanguage
+        frm.Initialize(False)
+        Assert.Equal("English", frm.cbxLanguage.Text)
+        g.Region = DalvirixRegion.AM
+        g.SetLaParts(True)
+        frm = New frmSelectRegionLanguage
+        frm.Initialize(False)
+        Assert.Equal(0, frm.cbxRegion.SelectedIndex)
     End Sub
 
     <Fact>
@@ -207,5 +218,15 @@ Public Class StartupTests
 
         Assert.Equal({"A", "C", "B", "H"}, list.Select(Function(h) h.DisplayText).ToArray)
         Assert.Equal({False, False, True}, list.Take(3).Select(Function(h) h.Checked).ToArray)
+
+        ' Cancel puts back the names edited in the dialog.
+        frm = New frmConfigureColumns
+        frm.Initialize(list)
+        frm.Show()
+        frm.lbxColumns.SelectedIndex = 0
+        frm.txtCustomName.Text = "Renamed"
+        frm.chkUseCustomName.Checked = True
+        CallPrivate(frm, "btnCancel_Click", Nothing, EventArgs.Empty)
+        Assert.Equal({"A", "C", "B", "H"}, list.Select(Function(h) h.ToString).ToArray)
     End Sub
 End Class

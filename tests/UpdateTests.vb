@@ -96,4 +96,43 @@ Public Class UpdateTests
         Next
         Assert.False(File.Exists(Path.Combine(g.AppDataPath(True), "Outside.pdf")))
     End Sub
+
+    <Fact>
+    Public Sub BrokenOffPdfDownloadLeavesNoFileAndShowsTheError()
+        StartGlobals()
+        ' A PDF server (the tests' App.config points at this port) that announces 1000 bytes, sends 10 and hangs up.
+        Dim listener As New System.Net.Sockets.TcpListener(System.Net.IPAddress.Loopback, ServerPort)
+        listener.Start()
+        Dim pdfServer As New Threading.Thread(Sub()
+                                                  Using client As System.Net.Sockets.TcpClient = listener.AcceptTcpClient()
+                                                      Dim reader As New StreamReader(client.GetStream())
+                                                      While reader.ReadLine() <> String.Empty
+                                                      End While
+                                                      Dim bytes() As Byte = Text.Encoding.ASCII.GetBytes("HTTP/1.1 200 OK" & vbCrLf & "Content-Length: 1000" & vbCrLf & vbCrLf & "%PDF-1.4 x")
+                                                      client.GetStream().Write(bytes, 0, bytes.Length)
+                                                  End Using
+                                              End Sub)
+        pdfServer.Start()
+        Dim pdf As New PdfFileListEntry("Guide.pdf", New Date(2026, 3, 1), 1000)
+        Using answer As New ModalAnswer(Sub(f) If Not TypeOf f Is frmPdfDownloadProgress Then f.Close())
+            Assert.Equal(String.Empty, pdf.EnsureLatestAndGetFullPath())
+            Assert.Contains("The download ended after 10 of 1000 bytes.", answer.Seen.Select(Function(f) MessageText(f)))
+        End Using
+        listener.Stop()
+        Assert.False(File.Exists(pdf.LocalFileFullPath))
+    End Sub
+
+    <Fact>
+    Public Sub UpdaterCleanupDeletesOnlyTheOldToolsFiles()
+        Dim g As DalvirixGlobals = StartGlobals()
+        Dim strApp As String = Path.Combine(g.AppDataPath(False), "App")
+        Directory.CreateDirectory(strApp)
+        For Each strFile As String In {"A9Tool.exe", "A9Tool.dll", "Aldenor.dll", "AldenorDalvirix.exe"}
+            File.WriteAllText(Path.Combine(strApp, strFile), String.Empty)
+        Next
+        Aldenor.IO.SwFile.ApplicationPathSet(strApp)
+        g.IniFile.WriteEntry("Download", "NewVersionDownloaded", "true")
+        Call New frmDownloadLatestVersion().UpdateUpdater()
+        Assert.Equal({"Aldenor.dll", "AldenorDalvirix.exe"}, Directory.GetFiles(strApp).Select(Function(f) Path.GetFileName(f)).OrderBy(Function(f) f).ToArray)
+    End Sub
 End Class

@@ -50,6 +50,8 @@ Namespace Aldenor.Net
                                 If answer <> String.Empty Then Return answer
                                 count = input.Read(buffer, 0, buffer.Length)
                             End While
+                            ' Mono ends the read quietly when the connection breaks off; .NET reports it.
+                            If response.ContentLength > bytesRead Then Return "The download ended after " & bytesRead & " of " & response.ContentLength & " bytes."
                         End Using
                     End Using
                 End Using
