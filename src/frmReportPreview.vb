@@ -51,6 +51,7 @@ Public Class frmReportPreview
     If CStr(reg.GetValue("Print_Background")) = "yes" Then
       WebBrowser1.ShowPrintDialog()
     End If
+    reg.Close()
 
   End Sub
 

@@ -52,10 +52,14 @@ Module modMain
         ' once.
         If Not DalvirixGlobals.Current.IniFile.ReadBoolean("Application", "FileTypeRegistered", False) Then
             Try
-                Microsoft.Win32.Registry.ClassesRoot.CreateSubKey(".bel").SetValue("", "bel", Microsoft.Win32.RegistryValueKind.String)
+                Using reg As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.ClassesRoot.CreateSubKey(".bel")
+                    reg.SetValue("", "bel", Microsoft.Win32.RegistryValueKind.String)
+                End Using
                 ' The quotes keep an executable path or document path that contains spaces as
                 ' a single argument.
-                Microsoft.Win32.Registry.ClassesRoot.CreateSubKey("bel\shell\open\command").SetValue("", """" & Application.ExecutablePath & """ ""%1"" ", Microsoft.Win32.RegistryValueKind.String)
+                Using reg As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.ClassesRoot.CreateSubKey("bel\shell\open\command")
+                    reg.SetValue("", """" & Application.ExecutablePath & """ ""%1"" ", Microsoft.Win32.RegistryValueKind.String)
+                End Using
                 DalvirixGlobals.Current.IniFile.WriteEntry("Application", "FileTypeRegistered", "true")
             Catch ex As Exception
             End Try
