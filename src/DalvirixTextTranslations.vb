@@ -17,10 +17,10 @@ Public Class DalvirixTextTranslations
         If DalvirixGlobals.Current.AltUI Then
             Return GetText(strTextId, strFormId, bg.Language, bg.Region)
         Else
-            Return GetTextx(strTextId, strFormId, bg.Language, bg.Region)
+            Return GetTextFromRows(strTextId, strFormId, bg.Language, bg.Region)
         End If
     End Function
-    Private Shared Function GetTextx(ByVal strTextId As String, ByVal strFormId As String, ByVal intLanguage As DalvirixLanguage, ByVal intRegion As DalvirixRegion) As String
+    Private Shared Function GetTextFromRows(ByVal strTextId As String, ByVal strFormId As String, ByVal intLanguage As DalvirixLanguage, ByVal intRegion As DalvirixRegion) As String
         If TextDataTable Is Nothing Then
             ' The LIKE match keeps any row whose LanguageRegion contains the region code, so
             ' region AF loads both DE-AF and EN-AF.

@@ -7,8 +7,8 @@ Public Class frmCustomerInformation
         LoadCustomerFields()
     End Sub
 
-    Public Sub InitializeForProject(ByVal belProject As DalvirixProject)
-        CurrentProject = belProject
+    Public Sub InitializeForProject(ByVal prj As DalvirixProject)
+        CurrentProject = prj
 
         LoadCustomerFields()
     End Sub

@@ -6,18 +6,18 @@ Public Class frmLoadPercentages
     Public Property percents() As Decimal()
 
     'Initialize inputs
-    Public Function Initialize(ByVal intPercents As Decimal()) As String
+    Public Function Initialize(ByVal decPercents As Decimal()) As String
         Dim strError As String = String.Empty
         ' The caller's array is kept by reference, so OK writes the confirmed values back into the
         ' caller's own array.
-        percents = intPercents
+        percents = decPercents
         ' Each rounded value must fall within the control's Minimum and Maximum, or setting Value
         ' throws.
-        nudOutsideAir.Value = SwMath.Round(Convert.ToDouble(percents(0)), 0.1)
-        nudSkin.Value = SwMath.Round(Convert.ToDouble(percents(1)), 0.1)
-        nudPlug.Value = SwMath.Round(Convert.ToDouble(percents(2)), 0.1)
-        nudPeople.Value = SwMath.Round(Convert.ToDouble(percents(3)), 0.1)
-        nudLighting.Value = SwMath.Round(Convert.ToDouble(percents(4)), 0.1)
+        nudOutsideAir.Value = SwMath.Round(percents(0), 0.1)
+        nudSkin.Value = SwMath.Round(percents(1), 0.1)
+        nudPlug.Value = SwMath.Round(percents(2), 0.1)
+        nudPeople.Value = SwMath.Round(percents(3), 0.1)
+        nudLighting.Value = SwMath.Round(percents(4), 0.1)
 
         'Sanity check (total should equal 100)
         Dim curSum = nudOutsideAir.Value + nudSkin.Value + nudPlug.Value + nudPeople.Value + nudLighting.Value

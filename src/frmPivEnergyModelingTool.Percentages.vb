@@ -208,11 +208,11 @@ Show_Error:
     End Sub
 
     Private Sub UpdatePieCharts()
-        lblOutsideAirCooling.Text = SwMath.Round(CType(PercentsCooling(0), Double), 0.1).ToString & "%"
-        lblSkinCooling.Text = SwMath.Round(CType(PercentsCooling(1), Double), 0.1).ToString & "%"
-        lblPlugCooling.Text = SwMath.Round(CType(PercentsCooling(2), Double), 0.1).ToString & "%"
-        lblPeopleCooling.Text = SwMath.Round(CType(PercentsCooling(3), Double), 0.1).ToString & "%"
-        lblLightingCooling.Text = SwMath.Round(CType(PercentsCooling(4), Double), 0.1).ToString & "%"
+        lblOutsideAirCooling.Text = SwMath.Round(PercentsCooling(0), 0.1).ToString & "%"
+        lblSkinCooling.Text = SwMath.Round(PercentsCooling(1), 0.1).ToString & "%"
+        lblPlugCooling.Text = SwMath.Round(PercentsCooling(2), 0.1).ToString & "%"
+        lblPeopleCooling.Text = SwMath.Round(PercentsCooling(3), 0.1).ToString & "%"
+        lblLightingCooling.Text = SwMath.Round(PercentsCooling(4), 0.1).ToString & "%"
         Dim iIndex As Integer = 0
         ' This loop needs the series to have at least as many points as the array has entries, or
         ' Points(iIndex) throws. Point order must match the slot order set in UpdatePercentages.
@@ -224,11 +224,11 @@ Show_Error:
         ' set.
         chtCooling.ResetAutoValues()
 
-        lblOutsideAirHeating.Text = SwMath.Round(CType(PercentsHeating(0), Double), 0.1).ToString & "%"
-        lblSkinHeating.Text = SwMath.Round(CType(PercentsHeating(1), Double), 0.1).ToString & "%"
-        lblPlugHeating.Text = SwMath.Round(CType(PercentsHeating(2), Double), 0.1).ToString & "%"
-        lblPeopleHeating.Text = SwMath.Round(CType(PercentsHeating(3), Double), 0.1).ToString & "%"
-        lblLightingHeating.Text = SwMath.Round(CType(PercentsHeating(4), Double), 0.1).ToString & "%"
+        lblOutsideAirHeating.Text = SwMath.Round(PercentsHeating(0), 0.1).ToString & "%"
+        lblSkinHeating.Text = SwMath.Round(PercentsHeating(1), 0.1).ToString & "%"
+        lblPlugHeating.Text = SwMath.Round(PercentsHeating(2), 0.1).ToString & "%"
+        lblPeopleHeating.Text = SwMath.Round(PercentsHeating(3), 0.1).ToString & "%"
+        lblLightingHeating.Text = SwMath.Round(PercentsHeating(4), 0.1).ToString & "%"
         iIndex = 0
         For Each dVal As Decimal In PercentsHeating
             chtHeating.Series(0).Points(iIndex).SetValueY(dVal)
@@ -247,7 +247,7 @@ Show_Error:
         ' the Decimal conversion.
         Dim dLat As Decimal = (CType(Lat1, Decimal) - CType(Lat2, Decimal)) * 24859.82D / 360
         Dim dLng As Decimal = (CType(Lng1, Decimal) - CType(Lng2, Decimal)) * 24901.55D / 360
-        Return CType(CType(Math.Sqrt(CType(dLat * dLat + dLng * dLng, Double)), Decimal), Double)
+        Return CType(Math.Sqrt(dLat * dLat + dLng * dLng), Decimal)
 
     End Function
 

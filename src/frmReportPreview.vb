@@ -20,7 +20,7 @@ Public Class frmReportPreview
     reg = My.Computer.Registry.CurrentUser.CreateSubKey("Software\Microsoft\Internet Explorer\PageSetup")
 
     If CStr(reg.GetValue("Print_Background")) <> "yes" Then
-      Dim filename As String = "@ECHO OFF" & vbCrLf &
+      Dim batchText As String = "@ECHO OFF" & vbCrLf &
             "> %TEMP%.\PRINTBKGND.REG ECHO REGEDIT4" & vbCrLf &
             ">>%TEMP%.\PRINTBKGND.REG ECHO." & vbCrLf &
             ">>%TEMP%.\PRINTBKGND.REG ECHO [HKEY_CURRENT_USER\Software\Microsoft\Internet Explorer\PageSetup]" & vbCrLf &
@@ -29,7 +29,7 @@ Public Class frmReportPreview
             "DEL %TEMP%.\PRINTBKGND.REG"
       Dim path As String = "C:\Print.bat"
 
-      IO.SwFile.FileWriteAll(path, filename)
+      IO.SwFile.FileWriteAll(path, batchText)
 
       'Try Administrator deluxe
       Dim p As ProcessStartInfo = New ProcessStartInfo(path)

@@ -109,7 +109,7 @@ Module modMain
 
         Dim strVersion As String = DalvirixGlobals.Current.IniFile.ReadEntry("Application", "LastVersionRun", "", False)
 
-        DalvirixGlobals.Current.IniFile.WriteEntry("Application", "LastVersionRun", "1.0.112")
+        DalvirixGlobals.Current.IniFile.WriteEntry("Application", "LastVersionRun", DalvirixGlobals.Current.VersionNumber)
     End Sub
     Public Sub ResynchPartsDatabase()
         Dim strMdbPathLive As String, strMdbPathTech As String, strError As String = ""
